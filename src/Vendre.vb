@@ -121,18 +121,18 @@ Public Class Vendre
                     ' Stops at the first stock row whose Produit equals the combo text. That sets
                     ' prixNonValide to False, which Ok_Click requires.
                     While (prixNonValide = True)
-                        If (Gestionnaire.MonDataSet.Tables("stock")(l).Item("Produit") = ComboBox1.Text) Then
+                        If (Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("Produit") = ComboBox1.Text) Then
                             ' For example, quantity 3 at 5 gives 15. With a buy price of 4 the
                             ' profit is 15 - 12 = 3.
                             TextBox3.Text = CInt(TextBox1.Text) * CInt(TextBox2.Text)
-                            TextBox4.Text = CInt(TextBox3.Text) - (Gestionnaire.MonDataSet.Tables("stock")(l).Item("Prixdachatdelunite") * CInt(TextBox1.Text))
-                            qte = Gestionnaire.MonDataSet.Tables("stock")(l).Item("Qte")
-                            nbvend = Gestionnaire.MonDataSet.Tables("stock")(l).Item("Nombredejavendus")
-                            montvend = Gestionnaire.MonDataSet.Tables("stock")(l).Item("Montantdesventes")
-                            benef = Gestionnaire.MonDataSet.Tables("stock")(l).Item("Beneficefait")
-                            ptstoc = Gestionnaire.MonDataSet.Tables("stock")(l).Item("ValeurduStock")
-                            pnit = Gestionnaire.MonDataSet.Tables("stock")(l).Item("PrixdeVenteUnitaire")
-                            pa = Gestionnaire.MonDataSet.Tables("stock")(l).Item("Prixdachatdelunite")
+                            TextBox4.Text = CInt(TextBox3.Text) - (Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("Prixdachatdelunite") * CInt(TextBox1.Text))
+                            qte = Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("Qte")
+                            nbvend = Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("Nombredejavendus")
+                            montvend = Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("Montantdesventes")
+                            benef = Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("Beneficefait")
+                            ptstoc = Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("ValeurduStock")
+                            pnit = Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("PrixdeVenteUnitaire")
+                            pa = Gestionnaire.MonDataSet.Tables("stock").Rows(l).Item("Prixdachatdelunite")
                             prixNonValide = False
                         End If
                         l = l + 1

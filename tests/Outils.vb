@@ -1,0 +1,140 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Each test gets its own data folder (LocalApplicationData follows XDG_DATA_HOME under Mono) and
+''' fresh default forms; the forms are closed and the folder removed after the test.
+''' </summary>
+Public MustInherit Class TestSurDonnees
+    Implements IDisposable
+
+    Protected Const CodeActivation As String = "XW53P-18A5D-1S4A2-B8XWC"
+    Protected ReadOnly Dossier As String = Path.Combine(Path.GetTempPath(), "mg-" & Guid.NewGuid().ToString("N"))
+
+    Protected Sub New()
+        Directory.CreateDirectory(Dossier)
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Dossier, "donnees"))
+        FermerTout()
+    End Sub
+
+    ''' <summary>Closes every form and drops the default instances, as when the program ends.</summary>
+    Protected Shared Sub FermerTout()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Mon_Gestionnaire.My.MyProject.Forms.Gestionnaire = Nothing
+        Mon_Gestionnaire.My.MyProject.Forms.Demarrage = Nothing
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The program's default instances, as its own files name them.</summary>
+    Protected Shared ReadOnly Property FenetrePrincipale As Gestionnaire
+        Get
+            Return Mon_Gestionnaire.My.MyProject.Forms.Gestionnaire
+        End Get
+    End Property
+
+    Protected Shared ReadOnly Property FenetreDemarrage As Demarrage
+        Get
+            Return Mon_Gestionnaire.My.MyProject.Forms.Demarrage
+        End Get
+    End Property
+
+    ''' <summary>Starts the program: a new main window is shown.</summary>
+    Protected Shared Sub Demarrer()
+        FermerTout()
+        FenetrePrincipale.Show()
+        Attendre()
+    End Sub
+
+    Protected Shared Sub Attendre()
+        For i As Integer = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>First run: the company is registered through Demarrage.</summary>
+    Protected Shared Sub Inscrire()
+        Demarrer()
+        Remplir(FenetreDemarrage, CodeActivation)
+        FenetreDemarrage.Enregistrer.PerformClick()
+        Attendre()
+    End Sub
+
+    Protected Shared Sub Remplir(f As Demarrage, code As String)
+        f.TextBox1.Text = "Boutique Lumière"
+        f.TextBox2.Text = "SARL"
+        f.TextBox3.Text = "Commerce"
+        f.TextBox5.Text = "0022997000000"
+        f.TextBox6.Text = "Cotonou"
+        f.TextBox7.Text = "contact@lumiere.bj"
+        f.TextBox4.Text = code
+        f.TextBox9.Text = "admin"
+    End Sub
+
+    ''' <summary>The one open form of a type, as a button of the main window opened it.</summary>
+    Protected Shared Function Ouverte(Of T As Form)() As T
+        Attendre()
+        Return Application.OpenForms.OfType(Of T)().Single()
+    End Function
+
+    ''' <summary>A saved data file, as the program named it.</summary>
+    Protected Shared Function Lire(fichier As String) As DataSet
+        Dim carnet As New DataSet
+        Using flux As New FileStream(fichier, FileMode.Open, FileAccess.Read)
+            carnet.ReadXml(flux)
+        End Using
+        Return carnet
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        FermerTout()
+        Directory.Delete(Dossier, True)
+    End Sub
+End Class
+
+''' <summary>
+''' Clicks a button and answers the modal boxes that the click opens, as a user would: a message
+''' box is noted and closed; a folder or file dialog is accepted with the path preset on it.
+''' </summary>
+Public Class Boites
+    Private WithEvents Minuteur As New Timer With {.Interval = 50}
+    Private ReadOnly Messages As New List(Of String)
+
+    Public Shared Function Cliquer(bouton As Button) As List(Of String)
+        Dim b As New Boites
+        b.Minuteur.Start()
+        Try
+            bouton.PerformClick()
+            Application.DoEvents()
+        Finally
+            b.Minuteur.Stop()
+        End Try
+        Return b.Messages
+    End Function
+
+    Private Sub Minuteur_Tick(sender As Object, e As EventArgs) Handles Minuteur.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.Close()
+            ElseIf f.GetType().Name = "DialogForm" Then
+                Console.WriteLine("DIALOG " & f.Text)
+                For Each c In Tous(f)
+                    Console.WriteLine("  " & c.GetType().Name & " " & c.Name & " [" & c.Text & "]")
+                Next
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    Private Shared Iterator Function Tous(c As Control) As IEnumerable(Of Control)
+        For Each enfant As Control In c.Controls
+            Yield enfant
+            For Each petit In Tous(enfant)
+                Yield petit
+            Next
+        Next
+    End Function
+End Class
