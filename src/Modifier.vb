@@ -81,10 +81,11 @@ Public Class Modifier
     End Sub
 
     Private Sub Modifier_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If Gestionnaire.cont = True Then MsgBox("Vous avez une vente en cours") : Me.Close()
+        ' The close waits until the form is shown: under Mono a form closed inside its own Load stays open.
+        If Gestionnaire.cont = True Then MsgBox("Vous avez une vente en cours") : BeginInvoke(New MethodInvoker(AddressOf Close))
         Dim i As Integer                                                                    'Cette procedure sert à charger le combo box de produit
-        ' VB array bounds are inclusive: 3 rows give Prod(0..3), so the last entry stays empty and
-        ' shows as a blank choice.
+        ' VB array bounds are inclusive: 3 rows give Prod(0..3), so the last entry is an empty
+        ' string and shows as a blank choice.
         Dim Prod(Gestionnaire.MonDataSet.Tables("stock").Rows.Count) As String              'Creer un DataView Prod avec la colonne Produit ou teste les produits en stock et on les charge dans Prod ligne par ligne
         i = 0
         Dim View As New System.Data.DataView(Gestionnaire.MonDataSet.Tables("stock"))
@@ -93,6 +94,7 @@ Public Class Modifier
             Prod(i) = rw("Produit")
             i = i + 1
         Next
+        Prod(i) = ""
         ProdText.DataSource = Prod
         View.Dispose()
     End Sub

@@ -18,6 +18,7 @@ Public Class NouveauClient
                 End If
             Next
             If i = True Then
+                Gestionnaire.MonDataSet2.WriteXml(Gestionnaire.SavClientFile)
                 MsgBox("le contact existe dejà et donc a été modifié!")
             End If
             If i = False Then

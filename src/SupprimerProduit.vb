@@ -58,11 +58,12 @@ Public Class SupprimerProduit
   Private Sub SupprimerProduit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     If Gestionnaire.cont Then
       MsgBox("Vous avez une vente en cours")
-      Me.Close()
+      ' The close waits until the form is shown: under Mono a form closed inside its own Load stays open.
+      BeginInvoke(New MethodInvoker(AddressOf Close))
     End If
 
-    ' A VB array bound is the upper index, so this holds Count + 1 entries and the last one stays
-    ' Nothing.
+    ' A VB array bound is the upper index, so this holds Count + 1 entries and the last one is an
+    ' empty string.
     Dim Lestock(Gestionnaire.MonDataSet.Tables("stock").Rows.Count) As String
     Dim i As Integer = 0
 
@@ -74,6 +75,7 @@ Public Class SupprimerProduit
       Lestock(i) = CType(stock("Produit"), String)
       i += 1
     Next
+    Lestock(i) = ""
     Me.TextBox1.DataSource = Lestock
     ViewListeStock.Dispose()
   End Sub

@@ -9,7 +9,7 @@ Public Class Vendre
     Dim pa As Integer
     ''' <summary>
     ''' The VB upper bound is Rows.Count, so there is one slot per stock row plus a last slot left
-    ''' Nothing. The size is fixed when the form is built.
+    ''' blank. The size is fixed when the form is built.
     ''' </summary>
     Dim table(Gestionnaire.MonDataSet.Tables("stock").Rows.Count) As String
 
@@ -86,6 +86,7 @@ Public Class Vendre
             table(i) = row("Produit")
             i = i + 1
         Next
+        table(i) = ""
         ComboBox1.DataSource = table
         MyDataView.Dispose()
     End Sub
@@ -204,8 +205,8 @@ Public Class Vendre
                 ' match is selected.
                 If row.Item("Code").Contains(CodeText.Text) Then
                     i = i + 1
-                    ' The array grows by one for each match, which leaves a last slot empty.
-                    ReDim Preserve table(i)
+                    ' The array grows by one for each match.
+                    ReDim Preserve table(i - 1)
                     table(i - 1) = row.Item("Produit")
                 End If
             Next
@@ -215,7 +216,7 @@ Public Class Vendre
             Else
                 ' With no match the list shows a blank entry instead of the previous list.
                 i = 1
-                ReDim Preserve table(i)
+                ReDim Preserve table(i - 1)
                 table(i - 1) = ""
                 ComboBox1.DataSource = table
             End If

@@ -73,6 +73,32 @@ Public MustInherit Class TestSurDonnees
         f.TextBox9.Text = "admin"
     End Sub
 
+    ''' <summary>Adds a product through the main window's button and Ajouter.</summary>
+    Protected Shared Function AjouterProduit(nom As String, code As String, qte As String, achat As String, vente As String) As List(Of String)
+        FenetrePrincipale.BoutonAjouter.PerformClick()
+        Dim ajout = Ouverte(Of Ajouter)()
+        ajout.ProdText.Text = nom
+        ajout.CodeText.Text = code
+        ajout.QteText.Text = qte
+        ajout.PrixAchatText.Text = achat
+        ajout.PUniteText.Text = vente
+        Dim messages = Boites.Cliquer(ajout.Valider)
+        ajout.Dispose()
+        Return messages
+    End Function
+
+    ''' <summary>Sells a line through the main window's button and Vendre: product, quantity, ok, Valider.</summary>
+    Protected Shared Function VendreLigne(produit As String, qte As String) As List(Of String)
+        FenetrePrincipale.BoutonVendre.PerformClick()
+        Dim vente = Ouverte(Of Vendre)()
+        Dim messages = Boites.Cliquer(Sub() vente.ComboBox1.SelectedItem = produit)
+        vente.TextBox1.Text = qte
+        messages.AddRange(Boites.Cliquer(vente.OkPrix))
+        messages.AddRange(Boites.Cliquer(vente.Ok))
+        vente.Dispose()
+        Return messages
+    End Function
+
     ''' <summary>The one open form of a type, as a button of the main window opened it.</summary>
     Protected Shared Function Ouverte(Of T As Form)() As T
         Attendre()
@@ -101,12 +127,17 @@ End Class
 Public Class Boites
     Private WithEvents Minuteur As New Timer With {.Interval = 50}
     Private ReadOnly Messages As New List(Of String)
+    Private ReadOnly Dialogues As New HashSet(Of Form)
 
     Public Shared Function Cliquer(bouton As Button) As List(Of String)
+        Return Cliquer(AddressOf bouton.PerformClick)
+    End Function
+
+    Public Shared Function Cliquer(action As Action) As List(Of String)
         Dim b As New Boites
         b.Minuteur.Start()
         Try
-            bouton.PerformClick()
+            action()
             Application.DoEvents()
         Finally
             b.Minuteur.Stop()
@@ -119,12 +150,15 @@ Public Class Boites
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                 f.Close()
-            ElseIf f.GetType().Name = "DialogForm" Then
-                Console.WriteLine("DIALOG " & f.Text)
-                For Each c In Tous(f)
-                    Console.WriteLine("  " & c.GetType().Name & " " & c.Name & " [" & c.Text & "]")
-                Next
-                f.Close()
+            ElseIf f.GetType().Name = "DialogForm" AndAlso Dialogues.Add(f) Then
+                ' The dialog fills its lists on another thread: it is accepted once that is done.
+                Dim accepter = Tous(f).OfType(Of Button)().First(Function(c) c.Text = "Open" Or c.Text = "OK")
+                Dim attente As New Timer With {.Interval = 500}
+                AddHandler attente.Tick, Sub()
+                                             attente.Dispose()
+                                             accepter.PerformClick()
+                                         End Sub
+                attente.Start()
             End If
         Next
     End Sub
