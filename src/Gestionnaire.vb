@@ -104,4 +104,82 @@ Public Class Gestionnaire
         Dim fenetre As New Vendre
         fenetre.Show()
     End Sub
+
+    ''' <summary>
+    ''' Finishes the sale in progress: the running totals of each product go into its stock row,
+    ''' each line becomes a "vend" row and the buyer's order a "commande" row.
+    ''' </summary>
+    Private Sub ValiderVente_Click(sender As Object, e As EventArgs) Handles ValiderVente.Click
+        If cont Then
+            For Each vente As DataRow In MonDataSet3.Tables("vente").Rows
+                For Each rw As DataRow In MonDataSet.Tables("stock").Rows
+                    If rw("Produit") = vente("nom") Then
+                        rw("Qte") = vente("t0")
+                        rw("Nombredejavendus") = vente("t1")
+                        rw("Montantdesventes") = vente("t2")
+                        rw("Beneficefait") = vente("t3")
+                        rw("ValeurduStock") = vente("t4")
+                    End If
+                Next
+            Next
+            If MonDataSet3.Tables("vend").Rows(0)("Produit") = " " Then
+                MonDataSet3.Tables("vend").Clear()
+            End If
+            For Each ligne As ListViewItem In ListView1.Items
+                MonDataSet3.Tables("vend").Rows.Add(ligne.SubItems(1).Text, ligne.SubItems(2).Text, ligne.SubItems(3).Text, ligne.SubItems(4).Text, Benefice(ligne), datvend)
+            Next
+            RechDat.Tables("commande").Rows.Add(datvend, NomClientText.Text, sommetot)
+            FermerVente()
+        End If
+    End Sub
+
+    ''' <summary>Cancels the sale in progress: each line is logged as "Annulé" and the stock stays as it was.</summary>
+    Private Sub AnnulerVente_Click(sender As Object, e As EventArgs) Handles AnnulerVente.Click
+        For Each ligne As ListViewItem In ListView1.Items
+            MonDataSet3.Tables("ajout").Rows.Add(ligne.SubItems(1).Text, ligne.SubItems(2).Text, "Annulé", ligne.SubItems(4).Text, Benefice(ligne), ligne.SubItems(4).Text, Date.Now)
+        Next
+        FermerVente()
+    End Sub
+
+    ' The profit of a sale line: its amount less the purchase price of its quantity, as Vendre computes it.
+    Private Function Benefice(ligne As ListViewItem) As Integer
+        Dim achat As Integer = 0
+        For Each rw As DataRow In MonDataSet.Tables("stock").Rows
+            If rw("Produit") = ligne.SubItems(1).Text Then achat = rw("Prixdachatdelunite")
+        Next
+        Return CInt(ligne.SubItems(4).Text) - achat * CInt(ligne.SubItems(2).Text)
+    End Function
+
+    ' Closes the sale: the running totals go back to their placeholder row, as Demarrage left them.
+    Private Sub FermerVente()
+        MonDataSet3.Tables("vente").Clear()
+        MonDataSet3.Tables("vente").Rows.Add(" ", 0, 0, 0, 0, 0)
+        ListView1.Items.Clear()
+        sommetot = 0
+        TextBox2.Clear()
+        cont = False
+        bobo = False
+        MonDataSet.WriteXml(SavStockFile)
+        MonDataSet3.WriteXml(Rapport)
+        RechDat.WriteXml(BDDFile)
+        StockView.DataSource = MonDataSet.Tables("stock")
+    End Sub
+
+    Private Sub RechercheProduit_TextChanged(sender As Object, e As EventArgs) Handles RechercheProduit.TextChanged
+        RechDat.Tables("rech2").Clear()
+        For Each rw As DataRow In MonDataSet.Tables("stock").Rows
+            If rw("Produit").Contains(RechercheProduit.Text) Then
+                RechDat.Tables("rech2").Rows.Add(rw("Produit"), rw("Qte"), rw("PrixdeVenteUnitaire"))
+            End If
+        Next
+    End Sub
+
+    Private Sub RechercheClient_TextChanged(sender As Object, e As EventArgs) Handles RechercheClient.TextChanged
+        RechDat.Tables("rech").Clear()
+        For Each rw As DataRow In MonDataSet2.Tables("clients").Rows
+            If rw("Nom").Contains(RechercheClient.Text) Then
+                RechDat.Tables("rech").Rows.Add(rw("Nom"), rw("Prenoms"), rw("Contact"), rw("Adresse"))
+            End If
+        Next
+    End Sub
 End Class

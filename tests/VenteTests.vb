@@ -1,7 +1,7 @@
 Public Class VenteTests
     Inherits TestSurDonnees
 
-    Private Sub Stock()
+    Private Sub Approvisionner()
         Inscrire()
         AjouterProduit("Savon", "SAV01", "12", "150", "200")
         AjouterProduit("Riz", "RIZ01", "10", "100", "150")
@@ -9,7 +9,7 @@ Public Class VenteTests
 
     <Fact>
     Public Sub Vendre_AjouteLesLignesALaVenteEnCours()
-        Stock()
+        Approvisionner()
         FenetrePrincipale.BoutonVendre.PerformClick()
         Dim vente = Ouverte(Of Vendre)()
         vente.ComboBox1.SelectedItem = "Savon"
@@ -40,7 +40,7 @@ Public Class VenteTests
 
     <Fact>
     Public Sub Vendre_RefuseTropDeQuantiteUnProduitEpuiseEtDesLettres()
-        Stock()
+        Approvisionner()
         AjouterProduit("Sel", "SEL01", "0", "10", "20")
         Assert.Equal({"Ce Produit n'est n'est pas assez dans le stock pour cette vente.", "Erreur! cliquez sur le bouton ok d'abord"}, VendreLigne("Savon", "13"))
         Assert.Equal({"Vous avez entré des lettres à la place des chiffres. Merci de revoir les champs.", "Erreur! cliquez sur le bouton ok d'abord"}, VendreLigne("Savon", "trois"))
@@ -53,7 +53,7 @@ Public Class VenteTests
 
     <Fact>
     Public Sub ApresRedemarrage_ModifierEtSupprimerRefusentPendantUneVente()
-        Stock()
+        Approvisionner()
         Demarrer()
         Assert.Empty(VendreLigne("Riz", "2"))
         Assert.Equal({"Vous avez une vente en cours"}, Boites.Cliquer(FenetrePrincipale.BoutonModifier))
@@ -63,5 +63,86 @@ Public Class VenteTests
         Assert.Empty(Application.OpenForms.OfType(Of SupprimerProduit)())
         Assert.Equal(2, FenetrePrincipale.MonDataSet.Tables("stock").Rows.Count)
         Assert.Equal("300", FenetrePrincipale.TextBox2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ValiderLaVente_EcritLeStockLesVentesEtLaCommandePuisLaFerme()
+        Approvisionner()
+        VendreLigne("Savon", "3")
+        VendreLigne("Riz", "2")
+        VendreLigne("Savon", "4")
+        Dim datvend = FenetrePrincipale.datvend
+        FenetrePrincipale.NomClientText.Text = "Dossou"
+        Assert.Empty(Boites.Cliquer(FenetrePrincipale.ValiderVente))
+
+        Dim stock = Lire(FenetrePrincipale.SavStockFile).Tables("stock")
+        Dim savon = stock.Select("Produit = 'Savon'").Single()
+        Assert.Equal({"5", "7", "1400", "350", "750"}, {savon("Qte"), savon("Nombredejavendus"), savon("Montantdesventes"), savon("Beneficefait"), savon("ValeurduStock")})
+        Assert.Equal("8", stock.Select("Produit = 'Riz'").Single()("Qte"))
+        Assert.Equal(5, FenetrePrincipale.StockView.Rows(0).Cells("Qte").Value)
+        Dim rapport = Lire(FenetrePrincipale.Rapport)
+        Dim ventes = rapport.Tables("vend").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray.Take(5)))
+        Assert.Equal({"Savon 3 200 600 150", "Riz 2 150 300 100", "Savon 4 200 800 200"}, ventes)
+        Assert.Equal(datvend, CDate(rapport.Tables("vend").Rows(0)("Date")))
+        Dim commande = Lire(FenetrePrincipale.BDDFile).Tables("commande").Rows.Cast(Of DataRow)().Last()
+        Assert.Equal({"Dossou", "1700"}, {commande("Nomcli"), commande("Total")})
+        Assert.Equal(" ", Assert.Single(rapport.Tables("vente").Rows.Cast(Of DataRow)())("nom"))
+        Assert.Equal({0, 0}, {FenetrePrincipale.ListView1.Items.Count, FenetrePrincipale.sommetot})
+        Assert.False(FenetrePrincipale.cont)
+        Assert.Equal("", FenetrePrincipale.TextBox2.Text)
+        Assert.Empty(Boites.Cliquer(FenetrePrincipale.BoutonModifier))
+        Assert.Single(Application.OpenForms.OfType(Of Modifier)())
+
+        Demarrer()
+        Assert.Empty(VendreLigne("Savon", "5"))
+        Assert.Empty(Boites.Cliquer(FenetrePrincipale.ValiderVente))
+        Assert.Equal("0", Lire(FenetrePrincipale.SavStockFile).Tables("stock").Select("Produit = 'Savon'").Single()("Qte"))
+        Assert.Equal(4, Lire(FenetrePrincipale.Rapport).Tables("vend").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AnnulerLaVente_JournaliseLesLignesEtLaisseLeStock()
+        Approvisionner()
+        VendreLigne("Savon", "3")
+        Assert.Empty(Boites.Cliquer(FenetrePrincipale.AnnulerVente))
+
+        Dim rapport = Lire(FenetrePrincipale.Rapport)
+        Dim annule = rapport.Tables("ajout").Select("Mode = 'Annulé'").Single()
+        Assert.Equal({"Savon", "3", "600", "150", "600"}, {annule("Produit"), annule("Qte"), annule("Prix"), annule("PV"), annule("Total")})
+        Assert.Equal(" ", rapport.Tables("vend").Rows(0)("Produit"))
+        Assert.Equal("12", Lire(FenetrePrincipale.SavStockFile).Tables("stock").Rows(0)("Qte"))
+        Assert.Equal(0, FenetrePrincipale.ListView1.Items.Count)
+        Assert.False(FenetrePrincipale.cont)
+    End Sub
+
+    <Fact>
+    Public Sub RechercheProduit_RemplitLesResultatsAvantEtApresRedemarrage()
+        Approvisionner()
+        FenetrePrincipale.RechercheProduit.Text = "Ri"
+        Dim trouve = Assert.Single(FenetrePrincipale.ResultatText.Rows.Cast(Of DataGridViewRow)())
+        Assert.Equal({"Riz", 10, 150}, {trouve.Cells("Produit").Value, trouve.Cells("Qte").Value, trouve.Cells("Prix de Vente").Value})
+        Assert.Empty(AjouterProduit("Sucre", "SUC01", "4", "50", "75"))
+
+        Demarrer()
+        Assert.Equal(0, FenetrePrincipale.ResultatText.Rows.Count)
+        FenetrePrincipale.RechercheProduit.Text = "S"
+        Assert.Equal({"Savon", "Sucre"}, FenetrePrincipale.RechDat.Tables("rech2").Rows.Cast(Of DataRow)().Select(Function(r) r("Produit")))
+    End Sub
+
+    <Fact>
+    Public Sub RechercheClient_RemplitLesResultats()
+        Inscrire()
+        For Each nom In {"Dossou", "Adjovi"}
+            FenetrePrincipale.BoutonClient.PerformClick()
+            Dim fiche = Ouverte(Of NouveauClient)()
+            fiche.NomText.Text = nom
+            fiche.PrenomsText.Text = "Jean"
+            fiche.ContactText.Text = "97000001"
+            fiche.AdresseText.Text = "Cotonou"
+            fiche.Valider.PerformClick()
+        Next
+        FenetrePrincipale.RechercheClient.Text = "Adj"
+        Dim trouve = Assert.Single(FenetrePrincipale.ResultatText2.Rows.Cast(Of DataGridViewRow)())
+        Assert.Equal({"Adjovi", "Jean", "97000001", "Cotonou"}, {trouve.Cells("Nom").Value, trouve.Cells("Prenoms").Value, trouve.Cells("Contact").Value, trouve.Cells("Adresse").Value})
     End Sub
 End Class
