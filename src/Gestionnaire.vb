@@ -105,6 +105,10 @@ Public Class Gestionnaire
         fenetre.Show()
     End Sub
 
+    Private Sub BoutonRapport_Click(sender As Object, e As EventArgs) Handles BoutonRapport.Click
+        RapportFichier.Lance()
+    End Sub
+
     ''' <summary>
     ''' Finishes the sale in progress: the running totals of each product go into its stock row,
     ''' each line becomes a "vend" row and the buyer's order a "commande" row.

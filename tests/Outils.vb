@@ -87,6 +87,29 @@ Public MustInherit Class TestSurDonnees
         Return messages
     End Function
 
+    ''' <summary>Modifier with a direction (1 add, 2 withdraw, 0 none), a quantity and the two prices.</summary>
+    Protected Shared Function ModifierProduit(produit As String, sens As Integer, qte As String, achat As String, vente As String) As List(Of String)
+        FenetrePrincipale.BoutonModifier.PerformClick()
+        Dim modif = Ouverte(Of Modifier)()
+        modif.ProdText.SelectedItem = produit
+        If sens = 1 Then modif.RadioButton1.Checked = True
+        If sens = 2 Then modif.RadioButton2.Checked = True
+        modif.QteText.Text = qte
+        modif.PrixAchatText.Text = achat
+        modif.PUniteText.Text = vente
+        Dim messages = Boites.Cliquer(modif.Valider)
+        modif.Dispose()
+        Return messages
+    End Function
+
+    ''' <summary>Deletes a product through the main window's button and SupprimerProduit.</summary>
+    Protected Shared Function SupprimerLeProduit(produit As String) As List(Of String)
+        FenetrePrincipale.BoutonSupprimer.PerformClick()
+        Dim suppression = Ouverte(Of SupprimerProduit)()
+        suppression.TextBox1.SelectedItem = produit
+        Return Boites.Cliquer(suppression.Button1)
+    End Function
+
     ''' <summary>Sells a line through the main window's button and Vendre: product, quantity, ok, Valider.</summary>
     Protected Shared Function VendreLigne(produit As String, qte As String) As List(Of String)
         FenetrePrincipale.BoutonVendre.PerformClick()
@@ -134,11 +157,21 @@ Public Class Boites
     End Function
 
     Public Shared Function Cliquer(action As Action) As List(Of String)
+        Dim erreur As Exception = Nothing
+        Dim messages = Cliquer(action, erreur)
+        If erreur IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erreur).Throw()
+        Return messages
+    End Function
+
+    ''' <summary>The same for a click that ends in an exception, handed back with the boxes seen before it.</summary>
+    Public Shared Function Cliquer(action As Action, ByRef erreur As Exception) As List(Of String)
         Dim b As New Boites
         b.Minuteur.Start()
         Try
             action()
             Application.DoEvents()
+        Catch ex As Exception
+            erreur = ex
         Finally
             b.Minuteur.Stop()
         End Try

@@ -51,10 +51,10 @@ Public Class StockTests
     Public Sub Modifier_AjouteRetireChangeLesPrixEtLImage()
         Inscrire()
         AjouterProduit("Savon", "SAV01", "12", "150", "200")
-        Assert.Empty(Modifier("Savon", 1, "5", "150", "200"))
-        Assert.Empty(Modifier("Savon", 2, "2", "150", "200"))
-        Assert.Empty(Modifier("Savon", 0, "0", "160", "220"))
-        Assert.Equal({"Vous n'avez fait aucune modification"}, Modifier("Savon", 0, "0", "160", "220"))
+        Assert.Empty(ModifierProduit("Savon", 1, "5", "150", "200"))
+        Assert.Empty(ModifierProduit("Savon", 2, "2", "150", "200"))
+        Assert.Empty(ModifierProduit("Savon", 0, "0", "160", "220"))
+        Assert.Equal({"Vous n'avez fait aucune modification"}, ModifierProduit("Savon", 0, "0", "160", "220"))
 
         Dim stock = Lire(FenetrePrincipale.SavStockFile).Tables("stock").Rows(0)
         Assert.Equal({"15", "220", "160", "2400"}, {stock("Qte"), stock("PrixdeVenteUnitaire"), stock("Prixdachatdelunite"), stock("ValeurduStock")})
@@ -76,21 +76,6 @@ Public Class StockTests
         Assert.NotNull(modif.PictureBox1.Image)
     End Sub
 
-    ''' <summary>Modifier with a direction (1 add, 2 withdraw, 0 none), a quantity and the two prices.</summary>
-    Private Function Modifier(produit As String, sens As Integer, qte As String, achat As String, vente As String) As List(Of String)
-        FenetrePrincipale.BoutonModifier.PerformClick()
-        Dim modif = Ouverte(Of Modifier)()
-        modif.ProdText.SelectedItem = produit
-        If sens = 1 Then modif.RadioButton1.Checked = True
-        If sens = 2 Then modif.RadioButton2.Checked = True
-        modif.QteText.Text = qte
-        modif.PrixAchatText.Text = achat
-        modif.PUniteText.Text = vente
-        Dim messages = Boites.Cliquer(modif.Valider)
-        modif.Dispose()
-        Return messages
-    End Function
-
     <Fact>
     Public Sub Supprimer_ApresRedemarrage_RetireLeProduitEtRefuseLeSeul()
         Inscrire()
@@ -98,22 +83,15 @@ Public Class StockTests
         AjouterProduit("Riz", "RIZ01", "10", "100", "150")
         Demarrer()
 
-        Assert.Empty(Supprimer("Savon"))
+        Assert.Empty(SupprimerLeProduit("Savon"))
         Assert.Empty(AjouterProduit("Sucre", "SUC01", "4", "50", "75"))
-        Assert.Empty(Supprimer("Riz"))
-        Assert.Equal({"le produit entré n'existe pas ou ne peut être supprimé parce qu'il est le seul dans la base de donnée !"}, Supprimer("Sucre"))
+        Assert.Empty(SupprimerLeProduit("Riz"))
+        Assert.Equal({"le produit entré n'existe pas ou ne peut être supprimé parce qu'il est le seul dans la base de donnée !"}, SupprimerLeProduit("Sucre"))
 
         Assert.Equal({"Sucre"}, Lire(FenetrePrincipale.SavStockFile).Tables("stock").Rows.Cast(Of DataRow)().Select(Function(r) r("Produit")))
         Dim suppressions = Lire(FenetrePrincipale.Rapport).Tables("ajout").Select("Mode = 'Suppression'")
         Assert.Equal({"Savon", "Riz"}, suppressions.Select(Function(r) r("Produit")))
     End Sub
-
-    Private Function Supprimer(produit As String) As List(Of String)
-        FenetrePrincipale.BoutonSupprimer.PerformClick()
-        Dim suppression = Ouverte(Of SupprimerProduit)()
-        suppression.TextBox1.SelectedItem = produit
-        Return Boites.Cliquer(suppression.Button1)
-    End Function
 
     <Fact>
     Public Sub NouveauClient_AjouteLeClientPuisMetAJourSonContact()
