@@ -110,6 +110,19 @@ Public MustInherit Class TestSurDonnees
         Return Boites.Cliquer(suppression.Button1)
     End Function
 
+    ''' <summary>Registers a client through the main window's button and NouveauClient.</summary>
+    Protected Shared Function NouveauClientSaisi(nom As String, prenoms As String, contact As String, adresse As String) As List(Of String)
+        FenetrePrincipale.BoutonClient.PerformClick()
+        Dim fiche = Ouverte(Of NouveauClient)()
+        fiche.NomText.Text = nom
+        fiche.PrenomsText.Text = prenoms
+        fiche.ContactText.Text = contact
+        fiche.AdresseText.Text = adresse
+        Dim messages = Boites.Cliquer(fiche.Valider)
+        fiche.Dispose()
+        Return messages
+    End Function
+
     ''' <summary>Sells a line through the main window's button and Vendre: product, quantity, ok, Valider.</summary>
     Protected Shared Function VendreLigne(produit As String, qte As String) As List(Of String)
         FenetrePrincipale.BoutonVendre.PerformClick()

@@ -96,24 +96,12 @@ Public Class StockTests
     <Fact>
     Public Sub NouveauClient_AjouteLeClientPuisMetAJourSonContact()
         Inscrire()
-        Assert.Empty(Client("Dossou", "Jean", "97000001", "Cotonou"))
-        Assert.Equal({"le contact existe dejà et donc a été modifié!"}, Client("Dossou", "Jean", "97000002", "Porto-Novo"))
+        Assert.Empty(NouveauClientSaisi("Dossou", "Jean", "97000001", "Cotonou"))
+        Assert.Equal({"le contact existe dejà et donc a été modifié!"}, NouveauClientSaisi("Dossou", "Jean", "97000002", "Porto-Novo"))
 
         Dim ligne = Assert.Single(FenetrePrincipale.ClientsView.Rows.Cast(Of DataGridViewRow)())
         Assert.Equal({"Dossou", "97000002", "Porto-Novo"}, {ligne.Cells("Nom").Value, ligne.Cells("Contact").Value, ligne.Cells("Adresse").Value})
         Dim enregistre = Assert.Single(Lire(FenetrePrincipale.SavClientFile).Tables("clients").Rows.Cast(Of DataRow)())
         Assert.Equal("97000002", enregistre("Contact"))
     End Sub
-
-    Private Function Client(nom As String, prenoms As String, contact As String, adresse As String) As List(Of String)
-        FenetrePrincipale.BoutonClient.PerformClick()
-        Dim fiche = Ouverte(Of NouveauClient)()
-        fiche.NomText.Text = nom
-        fiche.PrenomsText.Text = prenoms
-        fiche.ContactText.Text = contact
-        fiche.AdresseText.Text = adresse
-        Dim messages = Boites.Cliquer(fiche.Valider)
-        fiche.Dispose()
-        Return messages
-    End Function
 End Class

@@ -132,15 +132,8 @@ Public Class VenteTests
     <Fact>
     Public Sub RechercheClient_RemplitLesResultats()
         Inscrire()
-        For Each nom In {"Dossou", "Adjovi"}
-            FenetrePrincipale.BoutonClient.PerformClick()
-            Dim fiche = Ouverte(Of NouveauClient)()
-            fiche.NomText.Text = nom
-            fiche.PrenomsText.Text = "Jean"
-            fiche.ContactText.Text = "97000001"
-            fiche.AdresseText.Text = "Cotonou"
-            fiche.Valider.PerformClick()
-        Next
+        NouveauClientSaisi("Dossou", "Jean", "97000001", "Cotonou")
+        NouveauClientSaisi("Adjovi", "Jean", "97000001", "Cotonou")
         FenetrePrincipale.RechercheClient.Text = "Adj"
         Dim trouve = Assert.Single(FenetrePrincipale.ResultatText2.Rows.Cast(Of DataGridViewRow)())
         Assert.Equal({"Adjovi", "Jean", "97000001", "Cotonou"}, {trouve.Cells("Nom").Value, trouve.Cells("Prenoms").Value, trouve.Cells("Contact").Value, trouve.Cells("Adresse").Value})
