@@ -80,7 +80,9 @@ Public Class Ajouter
     End Sub
 
     Private Sub Ajouter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        PictureBox1.Image = System.Drawing.Image.FromFile("Sanstitre.png").GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, IntPtr.Zero)
+        Dim vide As Image = System.Drawing.Image.FromFile("Sanstitre.png")
+        PictureBox1.Image = vide.GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, IntPtr.Zero)
+        vide.Dispose()
 
     End Sub
 
@@ -88,13 +90,17 @@ Public Class Ajouter
         If ProdText.Text <> "" And ProdText.Text <> " " Then
             Dim maconexe As Image
 
-            Gestionnaire.OpenFileDialog1.ShowDialog()
+            ' A cancelled dialog still holds the last file chosen: nothing is taken then.
+            Dim choix As DialogResult = Gestionnaire.OpenFileDialog1.ShowDialog()
             Dim ImgPath As String = Gestionnaire.OpenFileDialog1.FileName
 
-            If System.IO.File.Exists(ImgPath) Then
+            If choix = DialogResult.OK And System.IO.File.Exists(ImgPath) Then
 
                 Try
-                    maconexe = System.Drawing.Image.FromFile(ImgPath).GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, IntPtr.Zero)
+                    Dim source As Image = System.Drawing.Image.FromFile(ImgPath)
+                    maconexe = source.GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, IntPtr.Zero)
+                    ' Only the thumbnail is kept, so the chosen file is not held open.
+                    source.Dispose()
                     PictureBox1.Image = maconexe
 
                     ' The image is stored as <product>.png whatever its format. An existing file

@@ -142,16 +142,18 @@ Public Class Modifier
 
     Private Sub ChoixImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoixImage.Click            'Procedure sur le click de changer image
         If ProdText.Text <> "" And ProdText.Text <> " " Then                                           'Si on a un produit selectioné
-            Gestionnaire.OpenFileDialog1.ShowDialog()                                                  'Donner accès a la fenetre de selection de fichier à l'utilisateur
+            Dim choix As DialogResult = Gestionnaire.OpenFileDialog1.ShowDialog()                      'Donner accès a la fenetre de selection de fichier à l'utilisateur
             chem = Gestionnaire.OpenFileDialog1.FileName                                            'Récupèrer le chemin où il a été stocké
-            ' File.Exists is False for an empty name, so a cancelled dialog changes nothing.
-            If System.IO.File.Exists(chem) Then                                                   'S'il existe
+            ' A cancelled dialog still holds the last file chosen, so it changes nothing.
+            If choix = DialogResult.OK And System.IO.File.Exists(chem) Then                       'S'il existe
 
                 Dim newImg As Image
                 Try
                     ' An unreadable image throws here and leaves imach and the picture as they
                     ' were.
-                    newImg = Image.FromFile(chem).GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, Nothing)
+                    Dim source As Image = Image.FromFile(chem)
+                    newImg = source.GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, Nothing)
+                    source.Dispose()
                     PictureBox1.Image = newImg                                              'Afficher le Thumbnail de l'image dans PictureBox1
                     ' The file is only copied into the images folder when Valider is clicked.
                     imach = True                                                        'Indiquer qu'une image a été seléctioné pour être copier dans le dossier image lorsque le client clique sur valider

@@ -158,27 +158,30 @@ End Class
 
 ''' <summary>
 ''' Clicks a button and answers the modal boxes that the click opens, as a user would: a message
-''' box is noted and closed; a folder or file dialog is accepted with the path preset on it.
+''' box is noted and closed; a folder or file dialog is accepted with the path preset on it, or
+''' cancelled when asked.
 ''' </summary>
 Public Class Boites
     Private WithEvents Minuteur As New Timer With {.Interval = 50}
     Private ReadOnly Messages As New List(Of String)
     Private ReadOnly Dialogues As New HashSet(Of Form)
+    Private Reponses As String() = {"Open", "OK"}
 
     Public Shared Function Cliquer(bouton As Button) As List(Of String)
         Return Cliquer(AddressOf bouton.PerformClick)
     End Function
 
-    Public Shared Function Cliquer(action As Action) As List(Of String)
+    Public Shared Function Cliquer(action As Action, Optional annuler As Boolean = False) As List(Of String)
         Dim erreur As Exception = Nothing
-        Dim messages = Cliquer(action, erreur)
+        Dim messages = Cliquer(action, erreur, annuler)
         If erreur IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(erreur).Throw()
         Return messages
     End Function
 
     ''' <summary>The same for a click that ends in an exception, handed back with the boxes seen before it.</summary>
-    Public Shared Function Cliquer(action As Action, ByRef erreur As Exception) As List(Of String)
+    Public Shared Function Cliquer(action As Action, ByRef erreur As Exception, Optional annuler As Boolean = False) As List(Of String)
         Dim b As New Boites
+        If annuler Then b.Reponses = {"Cancel"}
         b.Minuteur.Start()
         Try
             action()
@@ -197,8 +200,8 @@ Public Class Boites
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                 f.Close()
             ElseIf f.GetType().Name = "DialogForm" AndAlso Dialogues.Add(f) Then
-                ' The dialog fills its lists on another thread: it is accepted once that is done.
-                Dim accepter = Tous(f).OfType(Of Button)().First(Function(c) c.Text = "Open" Or c.Text = "OK")
+                ' The dialog fills its lists on another thread: it is answered once that is done.
+                Dim accepter = Tous(f).OfType(Of Button)().First(Function(c) Reponses.Contains(c.Text))
                 Dim attente As New Timer With {.Interval = 500}
                 AddHandler attente.Tick, Sub()
                                              attente.Dispose()

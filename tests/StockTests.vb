@@ -34,6 +34,13 @@ Public Class StockTests
         Dim historique = Assert.Single(Lire(FenetrePrincipale.Rapport).Tables("ajout").Rows.Cast(Of DataRow)())
         Assert.Equal({"Savon", "Ajout", "1800"}, {historique("Produit"), historique("Mode"), historique("Total")})
         Assert.Equal("Savon", Lire(FenetrePrincipale.SavStockFile).Tables("stock").Rows(0)("Produit"))
+
+        ' A dialog cancelled for the next product gives it no picture, not the last one chosen.
+        FenetrePrincipale.BoutonAjouter.PerformClick()
+        ajout = Ouverte(Of Ajouter)()
+        ajout.ProdText.Text = "Riz"
+        Assert.Empty(Boites.Cliquer(AddressOf ajout.ChoixImage.PerformClick, annuler:=True))
+        Assert.False(File.Exists(ImageDuProduit("Riz")))
     End Sub
 
     <Fact>
