@@ -95,12 +95,22 @@ Public Class Vendre
         Try
             Dim proceed As Boolean = True
 
-            ' And evaluates both sides. A quantity equal to the stock Qte is accepted.
+            ' And evaluates both sides. A quantity equal to what is left in stock is accepted.
             If (IsNumeric(TextBox1.Text) And IsNumeric(TextBox2.Text)) Then
+                If (CInt(TextBox1.Text) <= 0) Then
+                    MsgBox("La quantité vendue doit être supérieure à zéro.")
+                    proceed = False
+                End If
 
                 For Each row As DataRow In Gestionnaire.MonDataSet.Tables("stock").Rows
                     If (row.Item("Produit") = ComboBox1.SelectedValue) Then
-                        If (row.Item("Qte") < CInt(TextBox1.Text)) Then
+                        ' The stock row changes only when the sale is finished: after a first line of
+                        ' this product, what is left is t0 of its vente row.
+                        Dim reste As Integer = row.Item("Qte")
+                        For Each rowVente As DataRow In Gestionnaire.MonDataSet3.Tables("vente").Rows
+                            If (rowVente.Item("nom") = ComboBox1.SelectedValue) Then reste = rowVente.Item("t0")
+                        Next
+                        If (reste < CInt(TextBox1.Text)) Then
                             MsgBox("Ce Produit n'est n'est pas assez dans le stock pour cette vente.")
                             proceed = False
                         End If
@@ -189,7 +199,10 @@ Public Class Vendre
 
         ' The picture file is named after the product text under gestdocs\images.
         If IO.File.Exists(Gestionnaire.mypath + "\gestdocs\images\" + ComboBox1.Text + ".png") Then
-            PictureBox1.Image = DirectCast(Image.FromFile((Gestionnaire.mypath + "\gestdocs\images\" + ComboBox1.Text + ".png")), Image).GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, Nothing)
+            Dim source As Image = DirectCast(Image.FromFile((Gestionnaire.mypath + "\gestdocs\images\" + ComboBox1.Text + ".png")), Image)
+            PictureBox1.Image = source.GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, Nothing)
+            ' Only the thumbnail is kept, so the picture file is not held open.
+            source.Dispose()
         Else
             PictureBox1.Image = Nothing
         End If

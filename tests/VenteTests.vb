@@ -44,10 +44,14 @@ Public Class VenteTests
         AjouterProduit("Sel", "SEL01", "0", "10", "20")
         Assert.Equal({"Ce Produit n'est n'est pas assez dans le stock pour cette vente.", "Erreur! cliquez sur le bouton ok d'abord"}, VendreLigne("Savon", "13"))
         Assert.Equal({"Vous avez entré des lettres à la place des chiffres. Merci de revoir les champs.", "Erreur! cliquez sur le bouton ok d'abord"}, VendreLigne("Savon", "trois"))
+        Assert.Equal({"La quantité vendue doit être supérieure à zéro.", "Erreur! cliquez sur le bouton ok d'abord"}, VendreLigne("Savon", "-3"))
         Assert.Contains("Ce Produit est fini dans le stock et ne peut être vendu.", VendreLigne("Sel", "1"))
-        Assert.Empty(VendreLigne("Savon", "12"))
+        ' A second line of the same product is measured against what the first one left.
+        Assert.Empty(VendreLigne("Savon", "10"))
+        Assert.Equal({"Ce Produit n'est n'est pas assez dans le stock pour cette vente.", "Erreur! cliquez sur le bouton ok d'abord"}, VendreLigne("Savon", "3"))
+        Assert.Empty(VendreLigne("Savon", "2"))
         Assert.Contains("Le reste de ce produit vient d'être vendu.", VendreLigne("Savon", "1"))
-        Assert.Equal(1, FenetrePrincipale.ListView1.Items.Count)
+        Assert.Equal(2, FenetrePrincipale.ListView1.Items.Count)
         Assert.Equal(2400, FenetrePrincipale.sommetot)
     End Sub
 
