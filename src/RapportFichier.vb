@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Report totals are module fields, so they keep their values between calls to Lance. The sales
-''' totals are zeroed only after the report body has been written.
+''' totals are zeroed once the report body has been written, or has failed.
 ''' </summary>
 Module RapportFichier
     Dim benefice As Integer = 0
@@ -9,7 +9,7 @@ Module RapportFichier
     Dim somme2 As Integer = 0
     ''' <summary>
     ''' Writes the PDF report for the day or month chosen in Gestionnaire, then opens it. Nothing is
-    ''' written if the folder dialog is cancelled.
+    ''' written if the folder dialog is cancelled, and a report that fails is neither finished nor opened.
     ''' </summary>
     Public Sub Lance()
         Gestionnaire.FolderBrowserDialog1.Description = "Choisir l'emplacement du fichier"
@@ -24,8 +24,10 @@ Module RapportFichier
             ' minute from overwriting each other, because FileMode.Create replaces an existing
             ' file of that name.
             Dim NomFichier As String = Emplacement & "\Rapport du " & System.DateTime.Now.Day & "-" & System.DateTime.Now.Month & "-" & System.DateTime.Now.Year & " --" & " " & System.DateTime.Now.Hour & "h" & System.DateTime.Now.Minute & "mn" & System.DateTime.Now.Second & ".pdf"
+            Dim Flux As System.IO.FileStream = Nothing
             Try
-                iTextSharp.text.pdf.PdfWriter.GetInstance(MonDocument, New System.IO.FileStream(NomFichier, System.IO.FileMode.Create))
+                Flux = New System.IO.FileStream(NomFichier, System.IO.FileMode.Create)
+                iTextSharp.text.pdf.PdfWriter.GetInstance(MonDocument, Flux)
                 MonDocument.Open()
 
                 Dim para As New iTextSharp.text.Paragraph
@@ -370,20 +372,23 @@ Module RapportFichier
                 font = iTextSharp.text.FontFactory.GetFont("Comic Sans MS", 12, 3)
                 phrase = New iTextSharp.text.Phrase("Nom et signtature du demandeur.", font)
                 MonDocument.Add(phrase)
-                ' The reset runs only when the whole body succeeds. After a failure, the next call
-                ' starts from the totals that were already accumulated.
+                ' The totals are reset here, or in the Catch when the report fails, so that the
+                ' next call starts from zero.
                 somme = 0
                 benefice = 0
 
             Catch ex As Exception
                 ' Any failure, including a locked file, missing data or bad date text, is reported
-                ' here. The code after the Try still runs.
+                ' here. The file is released, and the unfinished document is neither closed nor opened.
                 MsgBox("Erreur sur le fichier Pdf. " & ex.Message)
+                somme = 0
+                benefice = 0
+                If Flux IsNot Nothing Then Flux.Close()
+                Return
             End Try
             ' Closing the document finishes the PDF, so it has to come before the file is opened.
             MonDocument.Close()
-            ' Process.Start opens the file with the program Windows associates with .pdf. It runs
-            ' even if the Catch was taken.
+            ' Process.Start opens the file with the program Windows associates with .pdf.
             Process.Start(NomFichier) ' Ouverture du fichier pdf.
         End If
     End Sub

@@ -66,6 +66,40 @@ Public Class RapportTests
         Assert.Contains("B" & ChrW(233) & "n" & ChrW(233) & "fice total fait : 150", texte)
     End Sub
 
+    ''' <summary>A report that fails: its one message, and no exception, for nothing is opened.</summary>
+    Private Function Echouer(dossierChoisi As String) As String
+        FenetrePrincipale.FolderBrowserDialog1.SelectedPath = dossierChoisi
+        Dim erreur As Exception = Nothing
+        Dim messages = Boites.Cliquer(AddressOf FenetrePrincipale.BoutonRapport.PerformClick, erreur)
+        Assert.Null(erreur)
+        Return Assert.Single(messages)
+    End Function
+
+    <Fact>
+    Public Sub RapportEnEchec_PrevientSansOuvrirEtNeFaussePasLeSuivant()
+        Inscrire()
+        AjouterProduit("Savon", "SAV01", "12", "150", "200")
+        VendreLigne("Savon", "3")
+        FenetrePrincipale.ValiderVente.PerformClick()
+        FenetrePrincipale.JourText.Text = Now.Day
+        FenetrePrincipale.Mois.Text = Now.Month
+        FenetrePrincipale.Anne.Text = Now.Year
+        Dim echec = Path.Combine(Dossier, "echec")
+
+        ' A sale without its profit stops the report in the sales table; the next one counts afresh.
+        Dim vend = FenetrePrincipale.MonDataSet3.Tables("vend")
+        vend.Rows.Add("Savon", 1, 200, 200, Nothing, Now)
+        Assert.StartsWith("Erreur sur le fichier Pdf.", Echouer(echec))
+        vend.Rows.RemoveAt(vend.Rows.Count - 1)
+        Dim messages As List(Of String) = Nothing
+        Assert.Contains("Somme totale des ventes : 600", Imprimer(Now.Day, Now.Month, Now.Year, messages))
+
+        ' A file that cannot be made, or a document left without a page, is reported and not opened.
+        Assert.StartsWith("Erreur sur le fichier Pdf.", Echouer(Path.Combine(Dossier, "absent", "dossier")))
+        FenetrePrincipale.SavDat.Tables("societe").Clear()
+        Assert.StartsWith("Erreur sur le fichier Pdf.", Echouer(echec))
+    End Sub
+
     <Fact>
     Public Sub RapportDuMois_ApresRedemarrage_GardeLesAutresJoursDuMoisEtRefuseUnMoisEnLettres()
         Inscrire()
@@ -86,7 +120,7 @@ Public Class RapportTests
         Assert.Contains(autreJour.Day & "/" & autreJour.Month & "/" & autreJour.Year & " Riz 10 ", ajouts)
         Assert.DoesNotContain("Sucre", ajouts)
 
-        Imprimer("", "décembre", Now.Year, messages)
-        Assert.StartsWith("Erreur sur le fichier Pdf.", Assert.Single(messages))
+        FenetrePrincipale.Mois.Text = "décembre"
+        Assert.StartsWith("Erreur sur le fichier Pdf.", Echouer(Path.Combine(Dossier, "echec")))
     End Sub
 End Class
