@@ -36,8 +36,7 @@ Module RapportFichier
                 ' Fonts must be registered from the Windows font folder before GetFont can find
                 ' "Comic Sans MS" by its family name.
                 fontPath = iTextSharp.text.FontFactory.RegisterDirectory("C:\windows\Fonts")
-                ' Style 3 is bold plus italic in iTextSharp (bold 1 + italic 2).
-                Dim font As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Comic Sans MS", 14, 3)
+                Dim font As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Comic Sans MS", 14, iTextSharp.text.Font.BOLDITALIC)
 
                 ' The company header reads the first row of "societe". If that table is empty, the
                 ' exception is caught below and the user sees the error message.
@@ -55,7 +54,7 @@ Module RapportFichier
                 para.SpacingBefore = 10
                 MonDocument.Add(para)
 
-                font = iTextSharp.text.FontFactory.GetFont("Comic Sans MS", 20, 3)
+                font = iTextSharp.text.FontFactory.GetFont("Comic Sans MS", 20, iTextSharp.text.Font.BOLDITALIC)
 
                 phrase = New iTextSharp.text.Phrase("        Rapport effectué le : " & System.DateTime.Now, font)
                 MonDocument.Add(phrase)
@@ -369,7 +368,7 @@ Module RapportFichier
 
 
                 'Fin Tableau de Ventes
-                font = iTextSharp.text.FontFactory.GetFont("Comic Sans MS", 12, 3)
+                font = iTextSharp.text.FontFactory.GetFont("Comic Sans MS", 12, iTextSharp.text.Font.BOLDITALIC)
                 phrase = New iTextSharp.text.Phrase("Nom et signtature du demandeur.", font)
                 MonDocument.Add(phrase)
                 ' The totals are reset here, or in the Catch when the report fails, so that the
