@@ -72,7 +72,7 @@ Public Class SupprimerProduit
     ' of by selected index.
     ViewListeStock.Sort = "Produit ASC"
     For Each stock As DataRowView In ViewListeStock
-      Lestock(i) = CType(stock("Produit"), String)
+      Lestock(i) = stock("Produit")
       i += 1
     Next
     Lestock(i) = ""

@@ -199,7 +199,7 @@ Public Class Vendre
 
         ' The picture file is named after the product text under gestdocs\images.
         If IO.File.Exists(Gestionnaire.mypath + "\gestdocs\images\" + ComboBox1.Text + ".png") Then
-            Dim source As Image = DirectCast(Image.FromFile((Gestionnaire.mypath + "\gestdocs\images\" + ComboBox1.Text + ".png")), Image)
+            Dim source As Image = Image.FromFile(Gestionnaire.mypath + "\gestdocs\images\" + ComboBox1.Text + ".png")
             PictureBox1.Image = source.GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, Nothing)
             ' Only the thumbnail is kept, so the picture file is not held open.
             source.Dispose()
