@@ -21,7 +21,7 @@ Public Class Gestionnaire
     Public lire As Boolean = False                                    'les fichiers enregistrés ont été lus
     Public enregistrement As Boolean = False                          'l'enregistrement de la société est en cours
     Public cont As Boolean = False                                    'une vente est en cours
-    Public bobo As Boolean = False
+    Public dateVenteFixee As Boolean = False                          'la date de la vente en cours est fixée
     Public sommetot As Integer = 0                                    'total de la vente en cours
     Public datvend As DateTime                                        'date de la vente en cours
 
@@ -162,7 +162,7 @@ Public Class Gestionnaire
         sommetot = 0
         TextBox2.Clear()
         cont = False
-        bobo = False
+        dateVenteFixee = False
         MonDataSet.WriteXml(SavStockFile)
         MonDataSet3.WriteXml(Rapport)
         RechDat.WriteXml(BDDFile)

@@ -65,7 +65,7 @@ Public Class Vendre
             ' only then.
             If (Gestionnaire.sommetot = 0) Then
                 Gestionnaire.datvend = DateTime.Now
-                Gestionnaire.bobo = True
+                Gestionnaire.dateVenteFixee = True
             End If
             Gestionnaire.sommetot += CInt(TextBox3.Text)
             Gestionnaire.TextBox2.Text = Gestionnaire.sommetot
