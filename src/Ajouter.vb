@@ -3,7 +3,7 @@ Public Class Ajouter
     ''' Form-level duplicate flag. It is set when the name already exists and reset only after the
     ''' duplicate message, so a corrected name can be retried.
     ''' </summary>
-    Dim i As Boolean = False
+    Dim existe As Boolean = False
 
     Private Sub Valider_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Valider.Click
         '' condition
@@ -13,10 +13,10 @@ Public Class Ajouter
 
             For Each row1 As DataRow In Gestionnaire.MonDataSet.Tables("stock").Rows
                 If row1("Produit") = ProdText.Text Then
-                    i = True
+                    existe = True
                 End If
             Next
-            If i = False Then
+            If existe = False Then
                 ''condition
 
                 If IsNumeric(QteText.Text) = True And IsNumeric(PUniteText.Text) = True And IsNumeric(PrixAchatText.Text) = True Then
@@ -70,7 +70,7 @@ Public Class Ajouter
 
             Else
                 MsgBox("ce produit existe dejà")
-                i = False
+                existe = False
             End If
         Else
             MsgBox("Erreur de saisie")
@@ -88,7 +88,7 @@ Public Class Ajouter
 
     Private Sub ChoixImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoixImage.Click
         If ProdText.Text <> "" And ProdText.Text <> " " Then
-            Dim maconexe As Image
+            Dim miniature As Image
 
             ' A cancelled dialog still holds the last file chosen: nothing is taken then.
             Dim choix As DialogResult = Gestionnaire.OpenFileDialog1.ShowDialog()
@@ -98,10 +98,10 @@ Public Class Ajouter
 
                 Try
                     Dim source As Image = System.Drawing.Image.FromFile(ImgPath)
-                    maconexe = source.GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, IntPtr.Zero)
+                    miniature = source.GetThumbnailImage(PictureBox1.Width, PictureBox1.Height, Nothing, IntPtr.Zero)
                     ' Only the thumbnail is kept, so the chosen file is not held open.
                     source.Dispose()
-                    PictureBox1.Image = maconexe
+                    PictureBox1.Image = miniature
 
                     ' The image is stored as <product>.png whatever its format. An existing file
                     ' is deleted first because File.Copy is called without overwrite. This happens

@@ -2,26 +2,26 @@ Imports System.data.OleDb
 
 Public Class NouveauClient
 
-    Dim i As Boolean = False
+    Dim existe As Boolean = False
 
     Private Sub Valider_Click(sender As System.Object, e As System.EventArgs) Handles Valider.Click
         ' Only an empty or single-space surname is refused.
         If (NomText.Text <> "") And (NomText.Text <> " ") Then
-            i = False
+            existe = False
             For Each row As DataRow In Gestionnaire.MonDataSet2.Tables("clients").Rows
                 ' Every row matching both surname and first names is updated; the loop does not
                 ' stop at the first.
                 If row("Nom") = NomText.Text And row("Prenoms") = PrenomsText.Text Then
                     row("Contact") = ContactText.Text
                     row("Adresse") = AdresseText.Text
-                    i = True
+                    existe = True
                 End If
             Next
-            If i = True Then
+            If existe = True Then
                 Gestionnaire.MonDataSet2.WriteXml(Gestionnaire.SavClientFile)
                 MsgBox("le contact existe dejà et donc a été modifié!")
             End If
-            If i = False Then
+            If existe = False Then
                 ' Needs at least one row. A first row whose surname is a single space counts as
                 ' filler, so the whole table is cleared before the new client is added.
                 If Gestionnaire.MonDataSet2.Tables("clients").Rows(0)("Nom") = " " Then
